@@ -150,9 +150,10 @@ Module frmMain
 
         frmStart.Show()
         ' Timer counts seconds since midnight and CInt rounds, so the splash screen stays up for
-        ' roughly 2.5 to 3.5 seconds.
+        ' roughly 2.5 to 3.5 seconds. Timer starts again from zero at midnight: past it, a day is
+        ' added back so that an end time after midnight is still reached.
         Dim intTempoFine As Integer = CInt(Timer + 3)
-        Do While intTempoFine > Timer
+        Do While intTempoFine > Timer + If(intTempoFine - Timer > 4, 86400, 0)
             ' DoEvents keeps the splash screen painting and responsive while this loop waits.
             Application.DoEvents()
         Loop
